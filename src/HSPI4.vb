@@ -57,6 +57,8 @@ Public Class HSPI4
         ' Reports a healthy status to the hub as soon as initialization runs; nothing here ever
         ' sets a failure status.
         Status = PluginStatus.Ok()
+        hs4 = HomeSeerSystem
+        VersionGreaterThan_4_1_13 = New Version(hs4.Version()) > New Version(4, 1, 13, 0)
 
     End Sub
     Protected Overrides Function OnSettingChange(pageId As String, currentView As AbstractView, changedView As AbstractView) As Boolean
