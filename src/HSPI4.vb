@@ -59,6 +59,10 @@ Public Class HSPI4
         Status = PluginStatus.Ok()
         hs4 = HomeSeerSystem
         VersionGreaterThan_4_1_13 = New Version(hs4.Version()) > New Version(4, 1, 13, 0)
+        ' Check for PluginSDK during Startup, on the UI thread, without holding up HomeSeer.
+        If My.Settings.CheckScriptingReferences AndAlso Not CurrentScriptingReferences().ToUpper.Contains("PLUGINSDK") Then
+            MainForm.BeginInvoke(New MethodInvoker(AddressOf MainForm.ShowScriptingReference))
+        End If
 
     End Sub
     Protected Overrides Function OnSettingChange(pageId As String, currentView As AbstractView, changedView As AbstractView) As Boolean

@@ -23,6 +23,11 @@ Partial Class belviTix
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.lstEvents = New System.Windows.Forms.ListBox()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.mnuScriptingReferences = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDebugSettings = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHomeSeerHelp = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
         'lstEvents
@@ -31,17 +36,47 @@ Partial Class belviTix
         Me.lstEvents.Name = "lstEvents"
         Me.lstEvents.TabIndex = 0
         '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuScriptingReferences, Me.mnuDebugSettings, Me.mnuHomeSeerHelp})
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.TabIndex = 1
+        '
+        'mnuScriptingReferences
+        '
+        Me.mnuScriptingReferences.Name = "mnuScriptingReferences"
+        Me.mnuScriptingReferences.Text = "Scripting References"
+        '
+        'mnuDebugSettings
+        '
+        Me.mnuDebugSettings.Name = "mnuDebugSettings"
+        Me.mnuDebugSettings.Text = "Debug Logging"
+        '
+        'mnuHomeSeerHelp
+        '
+        Me.mnuHomeSeerHelp.Name = "mnuHomeSeerHelp"
+        Me.mnuHomeSeerHelp.Text = "HomeSeer Help"
+        '
         'belviTix
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(530, 300)
         Me.Controls.Add(Me.lstEvents)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.MainMenuStrip = Me.MenuStrip1
         Me.Name = "belviTix"
         Me.Text = "pelneDor"
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
 
     Friend WithEvents lstEvents As System.Windows.Forms.ListBox
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuScriptingReferences As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDebugSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHomeSeerHelp As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -22,7 +22,14 @@ Module modMain
         Dim host As New Threading.Thread(
             Sub()
                 plugin.Connect(args)
-                plugin.MainForm.Invoke(Sub() frmTerminating.Show())
+                plugin.MainForm.Invoke(
+                    Sub()
+                        ' A dialog still open is closed first, so that closing the main form ends the program.
+                        For Each dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(frm) frm.Modal).ToList()
+                            dialog.Close()
+                        Next
+                        frmTerminating.Show()
+                    End Sub)
                 ' Long enough for a user to see it.
                 Threading.Thread.Sleep(1000)
                 plugin.MainForm.Invoke(Sub() plugin.MainForm.Close())
@@ -30,5 +37,12 @@ Module modMain
         host.IsBackground = True
         host.Start()
         Return plugin.MainForm
+    End Function
+
+    ''' <summary>
+    ''' HomeSeer's current ScriptingReferences (Config\settings.ini).
+    ''' </summary>
+    Public Function CurrentScriptingReferences() As String
+        Return hs4.GetINISetting("Settings", "ScriptingReferences", "", "settings.ini")
     End Function
 End Module

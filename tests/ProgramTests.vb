@@ -29,14 +29,31 @@ Public Class ProgramTests
         Console.SetOut(output)
     End Sub
 
-    ' Pumps the UI thread's messages until done returns True.
-    Private Shared Sub PumpUntil(done As Func(Of Boolean))
-        Dim giveUp As Date = Date.Now.AddSeconds(20)
+    ' Pumps the UI thread's messages until done returns True, or the time is up.
+    Private Shared Sub PumpUntil(done As Func(Of Boolean), Optional milliseconds As Integer = 20000)
+        Dim giveUp As Date = Date.Now.AddMilliseconds(milliseconds)
         Do Until done() OrElse Date.Now > giveUp
             Application.DoEvents()
             Thread.Sleep(10)
         Loop
     End Sub
+
+    ' Runs action on the UI thread; each dialog that opens meanwhile is kept and closed.
+    Private Shared Function DialogsDuring(action As Action) As List(Of Form)
+        Dim dialogs As New List(Of Form)
+        Using closer As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler closer.Tick,
+                Sub()
+                    For Each dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(frm) frm.Modal).ToList()
+                        dialogs.Add(dialog)
+                        dialog.Close()
+                    Next
+                End Sub
+            closer.Start()
+            action()
+        End Using
+        Return dialogs
+    End Function
 
     ' Connects the plug-in to HomeSeer with no calls to make, which sets hs4.
     Private Sub ConnectWithoutCalls()
@@ -112,5 +129,40 @@ Public Class ProgramTests
         settings.Reload()
         Assert.True(settings.DebugLoggingEnabled)
         Assert.Equal("/tmp/hs-debug.log", settings.DebugLogPath)
+    End Sub
+
+    <Fact>
+    Public Sub StartupOpensScriptingReferencesFilledFromSettingsIniOnlyWithoutPluginSdk()
+        Directory.CreateDirectory("Config")
+        For Each references As String In {"Foo;foo.dll", "foo;foo.dll,pluginsdk;bin\homeseer\PluginSdk.dll"}
+            File.WriteAllLines("Config/settings.ini", {"[Settings]", "ScriptingReferences=" & references})
+            output.GetStringBuilder().Clear()
+            Dim form As belviTix = Nothing
+            Dim dialogs As List(Of Form) = DialogsDuring(
+                Sub()
+                    form = Start({})
+                    form.Show()
+                    PumpUntil(Function() output.ToString().Contains("status: OK"))
+                    PumpUntil(Function() False, 500)
+                End Sub)
+            If references.Contains("pluginsdk") Then
+                Assert.Empty(dialogs)
+            Else
+                Assert.Equal("Foo;foo.dll", DirectCast(dialogs.Single(), frmScriptingReference).txtCurrentScriptingReference.Text)
+            End If
+            form.Close()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DebugLoggingMenuShowsTheSavedSettings()
+        settings.DebugLoggingEnabled = True
+        settings.DebugLogPath = "/tmp/hs-debug.log"
+        Using form As New belviTix
+            form.Show()
+            Dim dialog As frmDebugSettings = DialogsDuring(AddressOf form.mnuDebugSettings.PerformClick).Cast(Of frmDebugSettings).Single()
+            Assert.True(dialog.chkEnableDebugLog.Checked)
+            Assert.Equal("/tmp/hs-debug.log", dialog.txtDebugLogPath.Text)
+        End Using
     End Sub
 End Class
