@@ -32,13 +32,16 @@ Friend Class HsController
             lines(keyAt) = key & "=" & value
         End If
         Directory.CreateDirectory("Config")
-        File.WriteAllLines(Path.Combine("Config", fileName), lines)
+        File.WriteAllLines(IniPath(fileName), lines)
     End Sub
 
+    Private Shared Function IniPath(fileName As String) As String
+        Return Path.Combine("Config", fileName)
+    End Function
+
     Private Shared Function ReadLines(fileName As String) As List(Of String)
-        Dim filePath As String = Path.Combine("Config", fileName)
-        If Not File.Exists(filePath) Then Return New List(Of String)
-        Return File.ReadAllLines(filePath).ToList()
+        If Not File.Exists(IniPath(fileName)) Then Return New List(Of String)
+        Return File.ReadAllLines(IniPath(fileName)).ToList()
     End Function
 
     ' Finds the line of [section], the line of key within it and the line that ends the section;
