@@ -1,26 +1,5 @@
-Imports Scripting.Formatting
-Imports HomeSeerAPI
-Imports Scheduler
-Imports System.ComponentModel
-Imports Microsoft.Win32
-Imports System.Security.Permissions
-Imports Scripting
-Imports System.Deployment.Application
-Imports HSCF.Communication.Scs.Communication.EndPoints.Tcp
-Imports HSCF.Communication.ScsServices.Service
-Imports Microsoft.VisualBasic
-Imports System.Security.Policy
-Imports HSCF
-Imports System.Media
-Imports System.Net.Sockets
-Imports System.Data.SqlTypes
-Imports System.Collections.Generic
-Imports HSCF.Logging
 Imports HomeSeer.PluginSdk
 Imports HomeSeer.Jui.Views
-Imports HomeSeer.PluginSdk.Logging
-
-
 
 #Const LogIPC = False
 
