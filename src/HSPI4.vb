@@ -55,18 +55,13 @@ Public Class HSPI4
 
     Public Overrides Function PostBackProc(page As String, data As String, user As String, userRights As Integer) As String
 
-        Dim result As String
-        result = ""
-
-        Return result
+        Return ""
 
     End Function
 
 
     Public Function GetSampleSelectList() As String
-        Dim result As String
-        result = ""
-        Return result
+        Return ""
 
     End Function
 
@@ -84,10 +79,7 @@ Public Class HSPI4
     ''' </summary>
     Public Function GetTriggerOptionsHtml(ByVal numTriggerOptions As Integer) As List(Of String)
 
-        Dim htmlStrings As List(Of String)
-        htmlStrings = New List(Of String)
-
-        Return htmlStrings
+        Return New List(Of String)
 
     End Function
 
