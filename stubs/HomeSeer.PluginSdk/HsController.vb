@@ -31,7 +31,7 @@ Friend Class HsController
         Else
             lines(keyAt) = key & "=" & value
         End If
-        Directory.CreateDirectory("Config")
+        Directory.CreateDirectory(Path.GetDirectoryName(IniPath(fileName)))
         File.WriteAllLines(IniPath(fileName), lines)
     End Sub
 
